@@ -7,9 +7,9 @@
 #include <stdlib.h>
 #include <unistd.h>
 
+#define P100X_ConfigCodeError 4
 #define P100X_FindBoardError 7
 #define P100X_AdChannelError 8
-#define P100X_ConfigCodeError 4
 #define P100X_ExceedBoardNumber 14
 
 int SetEvent(int h);
