@@ -19,7 +19,8 @@ Public Class Form1Tests
                         box.Close()
                     Else
                         For Each form In Application.OpenForms.OfType(Of Form1)()
-                            If Find(Of Button)(form, "btnActive").Text = "Stop" Then Find(Of Button)(form, "btnActive").PerformClick()
+                            Dim active = Find(Of Button)(form, "btnActive")
+                            If active.Text = "Stop" Then active.PerformClick()
                         Next
                     End If
                 End Sub
