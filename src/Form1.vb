@@ -10,6 +10,7 @@ Public Class Form1
     Dim wSelectBoard As Short
     Dim wRetVal As Short
     Dim Yadf, Yadf2 As Single
+    Dim bClosing As Boolean
     Private Sub Form1_Load(ByVal sender As Object, ByVal e As System.EventArgs) Handles MyBase.Load
 
         pbGB = New Windows.Forms.PictureBox 'create picture object
@@ -98,6 +99,15 @@ Public Class Form1
         P100X_DriverClose()
         Me.Close()
     End Sub
+    Private Sub Form1_FormClosing(ByVal sender As Object, ByVal e As System.Windows.Forms.FormClosingEventArgs) Handles Me.FormClosing
+        ' Closing while acquiring ends the loop as Stop does and waits for it, so the loop does not
+        ' draw on a closed form.
+        If btnActive.Text = "Stop" Then
+            bClosing = True
+            btnActive.Text = "Active"
+            e.Cancel = True
+        End If
+    End Sub
     Private Sub btnActive_Click(ByVal sender As Object, ByVal e As System.EventArgs) Handles btnActive.Click
         Dim event_handle, L As Integer
         Dim wRetVal As Object
@@ -109,9 +119,6 @@ Public Class Form1
             btnExit.Enabled = True
             Exit Sub
         End If
-        btnActive.Text = "Stop"
-        ' Exit stays disabled while acquiring, so the driver is not closed under the running loop.
-        btnExit.Enabled = False
         ''*******Active the Board******
         If Val(nudActive.Text) > (Val(tbxTotal.Text) - 1) Or Val(nudActive.Text) < 0 Then
             MsgBox("Invalid Board Number,Please Retry!!!")
@@ -131,7 +138,11 @@ Public Class Form1
         If P100X_IntInstall(event_handle, DataNo) <> 0 Then
             MsgBox("Install IRQ Error!!!")
             CloseHandle(event_handle)
+            Exit Sub
         End If
+        btnActive.Text = "Stop"
+        ' Exit stays disabled while acquiring, so the driver is not closed under the running loop.
+        btnExit.Enabled = False
         While btnActive.Text = "Stop"
 
             'Reset the event before starting the trigger
@@ -164,7 +175,7 @@ Public Class Form1
                     wOldPoint.Y = 100 - (WaveData(0) - Val(lblYdown.Text)) * 100 / (Val(lblYup.Text) - Val(lblYdown.Text))
                     For L = 1 To DataNo - 1
                         'Set EndPoint
-                        wNewPoint.X = (L + 1) * 4
+                        wNewPoint.X = L * 4
                         wNewPoint.Y = 100 - (WaveData(L) - Val(lblYdown.Text)) * 100 / (Val(lblYup.Text) - Val(lblYdown.Text))
 
                         'Draw Line
@@ -175,12 +186,16 @@ Public Class Form1
                         System.Windows.Forms.Application.DoEvents()
 
                     Next L
+                    wPen.Dispose()
+                    wGraphics.Dispose()
                 End If
             End If
             System.Windows.Forms.Application.DoEvents()
         End While
         P100X_IntRemove()   'Force Remove Interrup 
         CloseHandle(event_handle)
+        ' A close asked for while acquiring is carried out as Exit once the interrupt is removed.
+        If bClosing Then btnExit_Click(sender, e)
 
     End Sub
 End Class

@@ -12,7 +12,7 @@ Module Module1
     <DllImport("Kernel32.DLL", EntryPoint:="WaitForSingleObject")> Public Function WaitForSingleObject(ByVal hHandle As Integer, ByVal dwMilliseconds As Integer) As Integer
     End Function
 
-    <DllImport("Kernel32.Dll", EntryPoint:="CloseHandle")> Public Function CloseHandle(ByRef hObject As Integer) As Integer
+    <DllImport("Kernel32.Dll", EntryPoint:="CloseHandle")> Public Function CloseHandle(ByVal hObject As Integer) As Integer
     End Function
 
     Public Declare Function ResetEvent Lib "kernel32" (ByVal hEvent As Integer) As Integer

@@ -58,13 +58,12 @@ int WaitForSingleObject(int h, int ms)
     return rc;
 }
 
-/* Declared ByRef in Module1.vb, so it receives the address of the handle variable. */
-int CloseHandle(int *h)
+int CloseHandle(int h)
 {
-    if (*h < 1 || *h > MAX_EVENTS) return 0;
+    if (h < 1 || h > MAX_EVENTS) return 0;
     pthread_mutex_lock(&lock);
-    events[*h - 1].used = 0;
-    pthread_cond_destroy(&events[*h - 1].cond);
+    events[h - 1].used = 0;
+    pthread_cond_destroy(&events[h - 1].cond);
     pthread_mutex_unlock(&lock);
     return 1;
 }

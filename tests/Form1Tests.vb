@@ -42,6 +42,10 @@ Public Class Form1Tests
         Return CType(GetType(Form1).GetField("WaveData", BindingFlags.NonPublic Or BindingFlags.Instance).GetValue(form), Single())
     End Function
 
+    Private Shared Function Invoke(moduleName As String, method As String, ParamArray args As Object()) As Object
+        Return GetType(Form1).Assembly.GetType(moduleName).GetMethod(method).Invoke(Nothing, args)
+    End Function
+
     <Fact>
     Public Sub StartShowsTheDriversBoards()
         Using form = Open(2)
@@ -99,6 +103,20 @@ Public Class Form1Tests
             Assert.Single(Run(AddressOf Find(Of Button)(form, "btnActive").PerformClick))
             Assert.All(Samples(form), Sub(sample) Assert.Equal(0F, sample))
         End Using
+        ' Closing the window while acquiring ends the loop, and the driver is closed after it.
+        Dim closing = Open(1)
+        Using timer As New Timer With {.Interval = 500}
+            AddHandler timer.Tick, Sub()
+                                       timer.Stop()
+                                       closing.Close()
+                                   End Sub
+            timer.Start()
+            Find(Of Button)(closing, "btnActive").PerformClick()
+        End Using
+        Assert.True(closing.IsDisposed)
+        Assert.NotEqual(0S, CShort(Invoke("P100x", "P100X_ActiveBoard", 0S)))
+        ' The event handle itself, not its variable's address, reaches CloseHandle.
+        Assert.Equal(1, CInt(Invoke("Module1", "CloseHandle", Invoke("Module1", "CreateEvent", 0, 0, 0, 0))))
     End Sub
 
     <Fact>
