@@ -80,7 +80,7 @@ Public Class Form1
     End Sub
     Private Sub cbxInput_SelectedIndexChanged(ByVal sender As Object, ByVal e As System.EventArgs) Handles cbxInput.SelectedIndexChanged
         ''change the limit of the Y axis of picture box according to the input range
-        Dim Yadf, Yadf2 As Single
+        Dim Yadf As Single
         wCfgCode = cbxInput.SelectedIndex
         If cbxCardType.SelectedIndex = 0 Then
             ' Gives limits of 10, 5, 2.5 and 1.25, matching the list order.
@@ -111,7 +111,6 @@ Public Class Form1
     Private Sub btnActive_Click(ByVal sender As Object, ByVal e As System.EventArgs) Handles btnActive.Click
         Dim event_handle, L As Integer
         Dim wRetVal As Object
-        Dim Yadf, Yadf2 As Single
         ' Clicking Stop re-enters this handler through DoEvents and only changes the text. The
         ' loop of the first call then sees it, leaves, and removes the interrupt.
         If btnActive.Text = "Stop" Then
