@@ -34,8 +34,8 @@ Public Class Form1
 
         wInitialCode = P100X_DriverInit(wTotalBoards)
         ' A nonzero code disables Active, so acquisition cannot start without the driver.
-        If wInitialCode <> 0 Then
-            MsgBox("Can not initial Driver!!!", 0, "PCI1002 Card Error")
+        If wInitialCode <> P100X_NoError Then
+            MsgBox("Can not initial Driver!!!", MsgBoxStyle.OkOnly, "PCI1002 Card Error")
             btnActive.Enabled = False
         Else
             btnActive.Enabled = True
@@ -123,7 +123,7 @@ Public Class Form1
             MsgBox("Invalid Board Number,Please Retry!!!")
             Exit Sub
         End If
-        If P100X_ActiveBoard(CShort(nudActive.Text)) <> 0 Then
+        If P100X_ActiveBoard(CShort(nudActive.Text)) <> P100X_NoError Then
             MsgBox("Can not Active Board")
             Exit Sub
         End If
@@ -134,7 +134,7 @@ Public Class Form1
             Exit Sub
         End If
         ' 2 Install Interrupt
-        If P100X_IntInstall(event_handle, DataNo) <> 0 Then
+        If P100X_IntInstall(event_handle, DataNo) <> P100X_NoError Then
             MsgBox("Install IRQ Error!!!")
             CloseHandle(event_handle)
             Exit Sub
@@ -149,8 +149,8 @@ Public Class Form1
             wChNo = cbxChannel.SelectedIndex
             wRetVal = P100X_IntStartExTrigger(wChNo, wCfgCode)
             ' Waits in 0.5 second slices and pumps messages between them, so a Stop click can end
-            ' the wait even if no trigger arrives. A return of 0 means the event was signalled.
-            While btnActive.Text = "Stop" And WaitForSingleObject(event_handle, 500) <> 0  ' 0.5 sec   
+            ' the wait even if no trigger arrives.
+            While btnActive.Text = "Stop" And WaitForSingleObject(event_handle, 500) <> WAIT_OBJECT_0  ' 0.5 sec   
                 System.Windows.Forms.Application.DoEvents()
             End While
             'Stop Interrupt
