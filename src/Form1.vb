@@ -133,7 +133,7 @@ Public Class Form1
             MsgBox("Create Event False!!!")
             Exit Sub
         End If
-        ' 2 Install Interrupt
+        ' Install Interrupt
         If P100X_IntInstall(event_handle, DataNo) <> P100X_NoError Then
             MsgBox("Install IRQ Error!!!")
             CloseHandle(event_handle)
